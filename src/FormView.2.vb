@@ -134,12 +134,12 @@ Partial Public Class FormView
             ' of the panel share them.
             tmpPulsantieraRow.FontType = TBCartellinoA6.Font.ToString()
             tmpPulsantieraRow.FontColor = TBCartellinoA6.ForeColor.ToString()
-            tmpPulsantieraRow.TextCartellinoA = TBCartellinoA6.Text
-            tmpPulsantieraRow.TextCartellinoB = TBCartellinoB6.Text
-            tmpPulsantieraRow.TextCartellinoC = TBCartellinoC6.Text
-            tmpPulsantieraRow.TextCartellinoD = TBCartellinoD6.Text
-            tmpPulsantieraRow.TextCartellinoE = TBCartellinoE6.Text
-            tmpPulsantieraRow.TextCartellinoF = TBCartellinoF6.Text
+            tmpPulsantieraRow.TextCartellinoA = String.Join(vbNewLine, TBCartellinoA6.Lines)
+            tmpPulsantieraRow.TextCartellinoB = String.Join(vbNewLine, TBCartellinoB6.Lines)
+            tmpPulsantieraRow.TextCartellinoC = String.Join(vbNewLine, TBCartellinoC6.Lines)
+            tmpPulsantieraRow.TextCartellinoD = String.Join(vbNewLine, TBCartellinoD6.Lines)
+            tmpPulsantieraRow.TextCartellinoE = String.Join(vbNewLine, TBCartellinoE6.Lines)
+            tmpPulsantieraRow.TextCartellinoF = String.Join(vbNewLine, TBCartellinoF6.Lines)
             tmpPulsantieraRow.NumCartellini = 6
             Try
 
@@ -192,12 +192,12 @@ Partial Public Class FormView
 
             tmpPulsantieraRow.FontType = TBCartellinoA6.Font.ToString()
             tmpPulsantieraRow.FontColor = TBCartellinoA6.ForeColor.ToString()
-            tmpPulsantieraRow.TextCartellinoA = TBCartellinoA6.Text
-            tmpPulsantieraRow.TextCartellinoB = TBCartellinoB6.Text
-            tmpPulsantieraRow.TextCartellinoC = TBCartellinoC6.Text
-            tmpPulsantieraRow.TextCartellinoD = TBCartellinoD6.Text
-            tmpPulsantieraRow.TextCartellinoE = TBCartellinoE6.Text
-            tmpPulsantieraRow.TextCartellinoF = TBCartellinoF6.Text
+            tmpPulsantieraRow.TextCartellinoA = String.Join(vbNewLine, TBCartellinoA6.Lines)
+            tmpPulsantieraRow.TextCartellinoB = String.Join(vbNewLine, TBCartellinoB6.Lines)
+            tmpPulsantieraRow.TextCartellinoC = String.Join(vbNewLine, TBCartellinoC6.Lines)
+            tmpPulsantieraRow.TextCartellinoD = String.Join(vbNewLine, TBCartellinoD6.Lines)
+            tmpPulsantieraRow.TextCartellinoE = String.Join(vbNewLine, TBCartellinoE6.Lines)
+            tmpPulsantieraRow.TextCartellinoF = String.Join(vbNewLine, TBCartellinoF6.Lines)
             tmpPulsantieraRow.NumCartellini = 6
 
             ' The row is edited in place, so only AcceptChanges is needed and no Add.
@@ -237,9 +237,9 @@ Partial Public Class FormView
             tmpPulsantieraRow.TextPulsantiera = DatasetPulsantiere.Tables("Pulsantiera").Rows.Count + 1
             tmpPulsantieraRow.FontType = TBCartellinoA3.Font.ToString()
             tmpPulsantieraRow.FontColor = TBCartellinoA3.ForeColor.ToString()
-            tmpPulsantieraRow.TextCartellinoA = TBCartellinoA3.Text
-            tmpPulsantieraRow.TextCartellinoB = TBCartellinoB3.Text
-            tmpPulsantieraRow.TextCartellinoC = TBCartellinoC3.Text
+            tmpPulsantieraRow.TextCartellinoA = String.Join(vbNewLine, TBCartellinoA3.Lines)
+            tmpPulsantieraRow.TextCartellinoB = String.Join(vbNewLine, TBCartellinoB3.Lines)
+            tmpPulsantieraRow.TextCartellinoC = String.Join(vbNewLine, TBCartellinoC3.Lines)
             ' Unused label columns get empty strings rather than staying unset, so every row has
             ' all six texts.
             tmpPulsantieraRow.TextCartellinoD = ""
@@ -279,9 +279,9 @@ Partial Public Class FormView
 
             tmpPulsantieraRow.FontType = TBCartellinoA3.Font.ToString()
             tmpPulsantieraRow.FontColor = TBCartellinoA3.ForeColor.ToString()
-            tmpPulsantieraRow.TextCartellinoA = TBCartellinoA3.Text
-            tmpPulsantieraRow.TextCartellinoB = TBCartellinoB3.Text
-            tmpPulsantieraRow.TextCartellinoC = TBCartellinoC3.Text
+            tmpPulsantieraRow.TextCartellinoA = String.Join(vbNewLine, TBCartellinoA3.Lines)
+            tmpPulsantieraRow.TextCartellinoB = String.Join(vbNewLine, TBCartellinoB3.Lines)
+            tmpPulsantieraRow.TextCartellinoC = String.Join(vbNewLine, TBCartellinoC3.Lines)
             ' Clearing D to F on update removes text left over when a six-button panel is resaved
             ' as three buttons.
             tmpPulsantieraRow.TextCartellinoD = ""
@@ -321,7 +321,7 @@ Partial Public Class FormView
 
             tmpPulsantieraRow.FontType = TBCartellinoA1.Font.ToString()
             tmpPulsantieraRow.FontColor = TBCartellinoA1.ForeColor.ToString()
-            tmpPulsantieraRow.TextCartellinoA = TBCartellinoA1.Text
+            tmpPulsantieraRow.TextCartellinoA = String.Join(vbNewLine, TBCartellinoA1.Lines)
             tmpPulsantieraRow.TextCartellinoB = ""
             tmpPulsantieraRow.TextCartellinoC = ""
             tmpPulsantieraRow.TextCartellinoD = ""
@@ -357,7 +357,7 @@ Partial Public Class FormView
             'Update selected record
             tmpPulsantieraRow.FontType = TBCartellinoA1.Font.ToString()
             tmpPulsantieraRow.FontColor = TBCartellinoA1.ForeColor.ToString()
-            tmpPulsantieraRow.TextCartellinoA = TBCartellinoA1.Text
+            tmpPulsantieraRow.TextCartellinoA = String.Join(vbNewLine, TBCartellinoA1.Lines)
             ' Clearing B to F on update removes text left over when a larger panel is resaved as a
             ' single button.
             tmpPulsantieraRow.TextCartellinoB = ""
