@@ -13,26 +13,52 @@ Friend Module Harness
     End Function
 
     ''' <summary>
-    ''' Runs an action that opens a modal window; once the window shows, reply gets it and must
-    ''' close it. Returns the window's message text.
+    ''' Runs an action that opens modal windows; each window that shows is handed to reply, which
+    ''' must close it. Returns the first window's message text.
     ''' </summary>
     Friend Function Answer(ByVal action As Action, ByVal reply As Action(Of Form)) As String
-        Dim text As String = Nothing
+        Dim texts As New List(Of String)
+        Dim answered As New HashSet(Of Form)
         Dim timer As New Timer() With {.Interval = 50}
         AddHandler timer.Tick, Sub()
-                                   Dim dialog As Form = Nothing
-                                   For Each f As Form In Application.OpenForms
-                                       If f.Modal Then dialog = f
+                                   For Each dialog As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                       If dialog.Modal AndAlso answered.Add(dialog) Then
+                                           texts.Add(MessageText(dialog))
+                                           reply(dialog)
+                                       End If
                                    Next
-                                   If dialog Is Nothing Then Return
-                                   timer.Stop()
-                                   text = MessageText(dialog)
-                                   reply(dialog)
                                End Sub
         timer.Start()
         action()
         timer.Dispose()
-        Return text
+        Return texts.FirstOrDefault()
+    End Function
+
+    ''' <summary>Types the labels on the tab of their panel size and presses its save button.</summary>
+    Friend Sub AddPanel(ByVal form As Art1235.FormView, ByVal ParamArray labels() As String)
+        Dim tab As Integer = If(labels.Length = 6, 0, If(labels.Length = 3, 1, 2))
+        form.tabControl.SelectedIndex = tab
+        For i As Integer = 0 To labels.Length - 1
+            form.tabControl.TabPages(tab).Controls(i).Text = labels(i)
+        Next
+        CType(form.tabControl.TabPages(tab).Controls(labels.Length), Button).PerformClick()
+    End Sub
+
+    ''' <summary>Raises a control's or dialog's event as the user's action would.</summary>
+    Friend Sub Raise(ByVal target As Object, ByVal onEvent As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, New Object() {e})
+    End Sub
+
+    ''' <summary>The user confirms a file name in the form's open dialog.</summary>
+    Friend Function OpenFile(ByVal form As Art1235.FormView, ByVal fileName As String) As String
+        form.openFileDialog.FileName = fileName
+        Return Answer(Sub() Raise(form.openFileDialog, "OnFileOk", New ComponentModel.CancelEventArgs()), Sub(d) d.Close())
+    End Function
+
+    Friend Function TempFile(ByVal content As String) As String
+        Dim path As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(path, content)
+        Return path
     End Function
 
     Private Function MessageText(ByVal dialog As Form) As String

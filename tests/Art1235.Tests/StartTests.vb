@@ -11,12 +11,4 @@ Public Class StartTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub ProbeMsgBox()
-        Using form = StartForm()
-            Dim r As MsgBoxResult
-            Dim t = Answer(Sub() r = MsgBox("hello there", MsgBoxStyle.OkCancel, "cap"), Sub(d) d.DialogResult = DialogResult.Cancel)
-            Console.WriteLine("TEXT=" & t & " R=" & r.ToString())
-        End Using
-    End Sub
 End Class
