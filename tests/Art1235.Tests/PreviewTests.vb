@@ -25,6 +25,16 @@ Public Class PreviewTests
         Return CType(dialog.CrystalReportViewer.Controls(0).Controls(0), PictureBox).Image.Width
     End Function
 
+    ''' <summary>Five six-button panels: two pages of the free sheet.</summary>
+    Private Shared Function FreeSheetForm() As Art1235.FormView
+        Dim form = StartForm()
+        form.BtnNewFile.PerformClick()
+        For i As Integer = 1 To 5
+            AddPanel(form, "A", "B", "C", "D", "E", "F")
+        Next
+        Return form
+    End Function
+
     Private Shared Function SixButtonForm() As Art1235.FormView
         Dim form = StartForm()
         form.BtnNewFile.PerformClick()
@@ -34,11 +44,7 @@ Public Class PreviewTests
 
     <Fact>
     Public Sub FreeSheetShowsThePanelsWithTheFieldsInsetFromTheirLabels()
-        Using form = StartForm()
-            form.BtnNewFile.PerformClick()
-            For i As Integer = 1 To 5
-                AddPanel(form, "A", "B", "C", "D", "E", "F")
-            Next
+        Using form = FreeSheetForm()
             form.RBtnLeftAlign.Checked = True
             Dim pages As String = Nothing, geometry As Integer() = Nothing, align As Alignment, sizeButtons As Boolean
             Dim caption = Preview(form, Sub(d)
@@ -58,11 +64,7 @@ Public Class PreviewTests
 
     <Fact>
     Public Sub FontButtonsChangeTheLabelFontAndKeepThePage()
-        Using form = StartForm()
-            form.BtnNewFile.PerformClick()
-            For i As Integer = 1 To 5
-                AddPanel(form, "A", "B", "C", "D", "E", "F")
-            Next
+        Using form = FreeSheetForm()
             Dim sizes As New List(Of Single), page As String = Nothing, top As Integer
             Preview(form, Sub(d)
                               Dim field = CType(Report(d).ReportDefinition.ReportObjects("FieldCartellinoA6"), FieldObject)
