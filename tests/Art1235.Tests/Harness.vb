@@ -39,7 +39,8 @@ Friend Module Harness
         Dim tab As Integer = If(labels.Length = 6, 0, If(labels.Length = 3, 1, 2))
         form.tabControl.SelectedIndex = tab
         For i As Integer = 0 To labels.Length - 1
-            form.tabControl.TabPages(tab).Controls(i).Text = labels(i)
+            ' As typed: one line each, whatever line break the platform's text box uses.
+            CType(form.tabControl.TabPages(tab).Controls(i), TextBox).Lines = labels(i).Split({vbCrLf}, StringSplitOptions.None)
         Next
         CType(form.tabControl.TabPages(tab).Controls(labels.Length), Button).PerformClick()
     End Sub
