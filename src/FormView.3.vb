@@ -824,6 +824,8 @@ Partial Public Class FormView
 
             Else
                 ' None of the layout options is checked, so no preview is opened.
+                Cursor = Cursors.Default
+                prvwForm.Dispose()
                 Exit Sub
             End If
 
@@ -871,8 +873,11 @@ Partial Public Class FormView
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, Application.ProductName)
             End Try
             ' A form shown with ShowDialog is not disposed when it closes. It is disposed here,
-            ' after the Try, whether or not an exception was caught.
+            ' after the Try, whether or not an exception was caught, and so are the reports.
             prvwForm.Dispose()
+            For Each rpt As ReportDocument In New ReportDocument() {rptCart, rptCart6Pul, rptCart3Pul, rptCart6PulDymo24mm, rptCart3PulDymo24mm, rptCart6PulDymo12mm, rptCart3PulDymo12mm, rptCartSingolo}
+                rpt.Dispose()
+            Next
 
             Cursor = Cursors.Default
 

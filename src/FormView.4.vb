@@ -33,8 +33,8 @@ Partial Public Class FormView
                     MyNumber = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoA, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
                     ' MinSize ends as the smallest fitted size among all non-empty labels of this
                     ' panel type. For example, fits of 14, 11 and 16 give 11, and the shared font
-                    ' becomes 11. With no non-empty label, MinSize stays at 1000 and that value is
-                    ' what the font receives.
+                    ' becomes 11. With no non-empty label, MinSize stays at 1000 and the font is
+                    ' left as it is.
                     If MinSize > MyNumber Then MinSize = MyNumber
                 End If
 
@@ -64,12 +64,14 @@ Partial Public Class FormView
                 End If
             Next
             ' devo aggiornare il font e tutto 
-            fontDialog.Font = New Font(fontDialog.Font.FontFamily, MinSize, fontDialog.Font.Style)
-            ' This pass runs before the fill loop below and replaces fontDialog.Font, so the
-            ' fitted sizes computed there are measured against the reduced font.
-            ' LoadFontParameters then pushes that font to every text box and overwrites FontType
-            ' and FontColor on every Pulsantiera row.
-            LoadFontParameters()
+            If MinSize < 1000 Then
+                fontDialog.Font = New Font(fontDialog.Font.FontFamily, MinSize, fontDialog.Font.Style)
+                ' This pass runs before the fill loop below and replaces fontDialog.Font, so the
+                ' fitted sizes computed there are measured against the reduced font.
+                ' LoadFontParameters then pushes that font to every text box and overwrites FontType
+                ' and FontColor on every Pulsantiera row.
+                LoadFontParameters()
+            End If
         End If
 
         Try
@@ -249,8 +251,10 @@ Partial Public Class FormView
                     If MinSize > MyNumber Then MinSize = MyNumber
                 End If
             Next
-            fontDialog.Font = New Font(fontDialog.Font.FontFamily, MinSize, fontDialog.Font.Style)
-            LoadFontParameters()
+            If MinSize < 1000 Then
+                fontDialog.Font = New Font(fontDialog.Font.FontFamily, MinSize, fontDialog.Font.Style)
+                LoadFontParameters()
+            End If
         End If
 
         Try
@@ -346,8 +350,10 @@ Partial Public Class FormView
                     If MinSize > MyNumber Then MinSize = MyNumber
                 End If
             Next
-            fontDialog.Font = New Font(fontDialog.Font.FontFamily, MinSize, fontDialog.Font.Style)
-            LoadFontParameters()
+            If MinSize < 1000 Then
+                fontDialog.Font = New Font(fontDialog.Font.FontFamily, MinSize, fontDialog.Font.Style)
+                LoadFontParameters()
+            End If
         End If
 
         Try
@@ -536,11 +542,11 @@ Partial Public Class FormView
         Try
             ' qui salvo il mio dataset nel file xml
             DatasetPulsantiere.WriteXml(saveFileDialog.FileName)
+            ' The title shows only the file name, without its folder.
+            Me.Text = Application.ProductName + " - " + Path.GetFileName(saveFileDialog.FileName)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, Application.ProductName)
         End Try
-        ' The title shows only the file name, without its folder.
-        Me.Text = Application.ProductName + " - " + Path.GetFileName(saveFileDialog.FileName)
     End Sub
 
     ''' <summary>

@@ -206,9 +206,9 @@ Partial Public Class FormView
     End Sub
 
     ''' <summary>
-    ''' Nodes without children are labels, and selecting them by user action is cancelled. This
-    ''' keeps SelectedNode always a panel node, which callers treat as a row index. Collapsing first
-    ''' leaves only the newly selected panel expanded.
+    ''' Nodes without children are labels, and selecting them is cancelled, whether by user action
+    ''' or by the control itself. This keeps SelectedNode always a panel node, which callers treat as
+    ''' a row index. Collapsing first leaves only the newly selected panel expanded.
     ''' </summary>
     Private Sub treeViewPulsantiere_BeforeSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewCancelEventArgs) Handles treeViewPulsantiere.BeforeSelect
         If e.Action = TreeViewAction.ByKeyboard Or e.Action = TreeViewAction.ByMouse Then
@@ -217,6 +217,8 @@ Partial Public Class FormView
             Else
                 e.Cancel = True
             End If
+        ElseIf e.Node.GetNodeCount(False) = 0 Then
+            e.Cancel = True
         ElseIf e.Action = TreeViewAction.Unknown AndAlso _
                treeViewPulsantiere.SelectedNode Is Nothing AndAlso _
                treeViewPulsantiere.GetNodeCount(False) > 0 AndAlso _
@@ -711,11 +713,11 @@ Partial Public Class FormView
                         Testa1 += 1
                         If OldIndex > 0 And IndexFine > OldIndex Then
                             ParzialeTesto = ParzialeTesto.Substring(OldIndex + 1)
-                            IndexFine = IndexFine - (OldIndex + 1)
+                            IndexFine = IndexFine - OldIndex
                             OldIndex = 0
                         Else
                             ParzialeTesto = ParzialeTesto.Substring(IndexFine)
-                            IndexFine = 0
+                            IndexFine = 1
                             OldIndex = 0
                         End If
                     Else

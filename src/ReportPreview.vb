@@ -4,7 +4,8 @@ Imports CrystalDecisions.ReportSource
 
 Public Class ReportPreview
     ''' <summary>
-    ''' Total page count, set only when the viewer loads and shown after the slash in the page box.
+    ''' Total page count, set when the viewer loads and after each font change, and shown after the
+    ''' slash in the page box.
     ''' </summary>
     Private ReportTotPageNum As Integer
 
@@ -61,10 +62,12 @@ Public Class ReportPreview
                 End If
             End If
         Next
-        ' RefreshReport re-renders the report so the new fonts show; the saved page number is then
-        ' shown again so the user stays on the same page.
+        ' RefreshReport re-renders the report so the new fonts show, and the page count is read again;
+        ' the saved page number is then shown again so the user stays on the same page.
         PreviewPage = CrystalReportViewer.GetCurrentPageNumber
         Me.CrystalReportViewer.RefreshReport()
+        CrystalReportViewer.ShowLastPage()
+        Me.ReportTotPageNum = CrystalReportViewer.GetCurrentPageNumber
         CrystalReportViewer.ShowNthPage(PreviewPage)
 
         Me.Cursor = Cursors.Default
@@ -125,6 +128,8 @@ Public Class ReportPreview
         ' the page the user was viewing.
         PreviewPage = CrystalReportViewer.GetCurrentPageNumber
         Me.CrystalReportViewer.RefreshReport()
+        CrystalReportViewer.ShowLastPage()
+        Me.ReportTotPageNum = CrystalReportViewer.GetCurrentPageNumber
         CrystalReportViewer.ShowNthPage(PreviewPage)
 
         Me.Cursor = Cursors.Default
@@ -167,7 +172,7 @@ Public Class ReportPreview
     End Sub
 
     ''' <summary>
-    ''' Shows "current / total", e.g. "3 / 12", with the total taken from the value saved at load.
+    ''' Shows "current / total", e.g. "3 / 12", with the total taken from the saved value.
     ''' </summary>
     Private Sub UpdateCurrentPageTextBox()
         Me.tBCurrPageNum.Text = _

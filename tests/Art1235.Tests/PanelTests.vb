@@ -103,6 +103,14 @@ Public Class PanelTests
             Assert.Equal(3L, row.NumCartellini)
             Assert.Equal({"Up", "", ""}, {row.TextCartellinoA, row.TextCartellinoD, row.TextCartellinoF})
             Assert.Equal(3, form.treeViewPulsantiere.Nodes(0).Nodes.Count)
+
+            ' A label node that the tree itself selects, as on focus, is refused too: a new
+            ' panel is added and no row is overwritten.
+            form.BtnNew.PerformClick()
+            form.treeViewPulsantiere.SelectedNode = form.treeViewPulsantiere.Nodes(1).Nodes(0)
+            AddPanel(form, "Gate")
+            Assert.Equal({"Up", "Bell", "Gate"}, form.DatasetPulsantiere.Pulsantiera.Select(Function(r) r.TextCartellinoA).ToArray())
+            Assert.Equal(0, form.treeViewPulsantiere.Nodes(1).Nodes(0).Nodes.Count)
         End Using
     End Sub
 

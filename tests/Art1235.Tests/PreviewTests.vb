@@ -182,6 +182,19 @@ Public Class PreviewTests
             Assert.Equal(CSng(smallest), form.TBCartellinoA6.Font.Size)
             Assert.All(form.DatasetCartellini.Cartellino, Sub(r) Assert.Equal(0, r.ChSize))
         End Using
+
+        ' With no panel of the paper's size there is nothing to fit, and the font stays.
+        Using form = StartForm()
+            form.BtnNewFile.PerformClick()
+            AddPanel(form, "Up", "Stop", "Down")
+            Dim size = form.fontDialog.Font.Size
+            form.RBCarta6Pulsanti.Checked = True
+            form.CBAutoMinSizeText.Checked = True
+            Preview(form, Sub(d)
+                          End Sub)
+            Assert.Equal(size, form.fontDialog.Font.Size)
+            Assert.Equal(size, form.TBCartellinoA3.Font.Size)
+        End Using
     End Sub
 
     <Fact>
