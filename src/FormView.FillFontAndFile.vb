@@ -88,8 +88,8 @@ Partial Public Class FormView
                     ' those columns keep whatever default the row was created with.
                     If CBAutoSizeText.Checked = True Then
                         MyRowCartellini.ChSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoA, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
-                        MyRowCartellini.Color = fontDialog.Color.Name.ToString
-                        MyRowCartellini.Font = fontDialog.Font.Name.ToString
+                        MyRowCartellini.Color = fontDialog.Color.Name
+                        MyRowCartellini.Font = fontDialog.Font.Name
                         MyRowCartellini.Style = fontDialog.Font.Style.ToString
                     Else
                         ' A ChSize of 0 marks a label with no fitted size, so it uses the font as
@@ -114,8 +114,8 @@ Partial Public Class FormView
                     MyRowCartellini.TextCartellino = MyRowPulsantiera.TextCartellinoB
                     If CBAutoSizeText.Checked = True Then
                         MyRowCartellini.ChSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoB, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
-                        MyRowCartellini.Color = fontDialog.Color.Name.ToString
-                        MyRowCartellini.Font = fontDialog.Font.Name.ToString
+                        MyRowCartellini.Color = fontDialog.Color.Name
+                        MyRowCartellini.Font = fontDialog.Font.Name
                         MyRowCartellini.Style = fontDialog.Font.Style.ToString
                     Else
                         MyRowCartellini.ChSize = 0
@@ -134,8 +134,8 @@ Partial Public Class FormView
                     MyRowCartellini.TextCartellino = MyRowPulsantiera.TextCartellinoC
                     If CBAutoSizeText.Checked = True Then
                         MyRowCartellini.ChSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoC, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
-                        MyRowCartellini.Color = fontDialog.Color.Name.ToString
-                        MyRowCartellini.Font = fontDialog.Font.Name.ToString
+                        MyRowCartellini.Color = fontDialog.Color.Name
+                        MyRowCartellini.Font = fontDialog.Font.Name
                         MyRowCartellini.Style = fontDialog.Font.Style.ToString
                     Else
                         MyRowCartellini.ChSize = 0
@@ -154,8 +154,8 @@ Partial Public Class FormView
                     MyRowCartellini.TextCartellino = MyRowPulsantiera.TextCartellinoD
                     If CBAutoSizeText.Checked = True Then
                         MyRowCartellini.ChSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoD, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
-                        MyRowCartellini.Color = fontDialog.Color.Name.ToString
-                        MyRowCartellini.Font = fontDialog.Font.Name.ToString
+                        MyRowCartellini.Color = fontDialog.Color.Name
+                        MyRowCartellini.Font = fontDialog.Font.Name
                         MyRowCartellini.Style = fontDialog.Font.Style.ToString
                     Else
                         MyRowCartellini.ChSize = 0
@@ -174,8 +174,8 @@ Partial Public Class FormView
                     MyRowCartellini.TextCartellino = MyRowPulsantiera.TextCartellinoE
                     If CBAutoSizeText.Checked = True Then
                         MyRowCartellini.ChSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoE, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
-                        MyRowCartellini.Color = fontDialog.Color.Name.ToString
-                        MyRowCartellini.Font = fontDialog.Font.Name.ToString
+                        MyRowCartellini.Color = fontDialog.Color.Name
+                        MyRowCartellini.Font = fontDialog.Font.Name
                         MyRowCartellini.Style = fontDialog.Font.Style.ToString
                     Else
                         MyRowCartellini.ChSize = 0
@@ -194,8 +194,8 @@ Partial Public Class FormView
                     MyRowCartellini.TextCartellino = MyRowPulsantiera.TextCartellinoF
                     If CBAutoSizeText.Checked = True Then
                         MyRowCartellini.ChSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoF, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
-                        MyRowCartellini.Color = fontDialog.Color.Name.ToString
-                        MyRowCartellini.Font = fontDialog.Font.Name.ToString
+                        MyRowCartellini.Color = fontDialog.Color.Name
+                        MyRowCartellini.Font = fontDialog.Font.Name
                         MyRowCartellini.Style = fontDialog.Font.Style.ToString
                     Else
                         MyRowCartellini.ChSize = 0
@@ -266,8 +266,8 @@ Partial Public Class FormView
                     MyRowCartellini.TextCartellino = MyRowPulsantiera.TextCartellinoA
                     If CBAutoSizeText.Checked = True Then
                         MyRowCartellini.ChSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoA, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
-                        MyRowCartellini.Color = fontDialog.Color.Name.ToString
-                        MyRowCartellini.Font = fontDialog.Font.Name.ToString
+                        MyRowCartellini.Color = fontDialog.Color.Name
+                        MyRowCartellini.Font = fontDialog.Font.Name
                         MyRowCartellini.Style = fontDialog.Font.Style.ToString
                     Else
                         MyRowCartellini.ChSize = 0
@@ -288,8 +288,8 @@ Partial Public Class FormView
                     MyRowCartellini.TextCartellino = MyRowPulsantiera.TextCartellinoB
                     If CBAutoSizeText.Checked = True Then
                         MyRowCartellini.ChSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoB, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
-                        MyRowCartellini.Color = fontDialog.Color.Name.ToString
-                        MyRowCartellini.Font = fontDialog.Font.Name.ToString
+                        MyRowCartellini.Color = fontDialog.Color.Name
+                        MyRowCartellini.Font = fontDialog.Font.Name
                         MyRowCartellini.Style = fontDialog.Font.Style.ToString
                     Else
                         MyRowCartellini.ChSize = 0
@@ -308,8 +308,8 @@ Partial Public Class FormView
                     MyRowCartellini.TextCartellino = MyRowPulsantiera.TextCartellinoC
                     If CBAutoSizeText.Checked = True Then
                         MyRowCartellini.ChSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoC, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
-                        MyRowCartellini.Color = fontDialog.Color.Name.ToString
-                        MyRowCartellini.Font = fontDialog.Font.Name.ToString
+                        MyRowCartellini.Color = fontDialog.Color.Name
+                        MyRowCartellini.Font = fontDialog.Font.Name
                         MyRowCartellini.Style = fontDialog.Font.Style.ToString
                     Else
                         MyRowCartellini.ChSize = 0
@@ -365,8 +365,8 @@ Partial Public Class FormView
                     MyRowCartellini.TextCartellino = MyRowPulsantiera.TextCartellinoA
                     If CBAutoSizeText.Checked = True Then
                         MyRowCartellini.ChSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoA, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
-                        MyRowCartellini.Color = fontDialog.Color.Name.ToString
-                        MyRowCartellini.Font = fontDialog.Font.Name.ToString
+                        MyRowCartellini.Color = fontDialog.Color.Name
+                        MyRowCartellini.Font = fontDialog.Font.Name
                         MyRowCartellini.Style = fontDialog.Font.Style.ToString
                     Else
                         MyRowCartellini.ChSize = 0
@@ -437,7 +437,7 @@ Partial Public Class FormView
 
         ' Font.Size is in the font's own unit, which is points for fonts built with the family,
         ' size and style constructor used above.
-        tBFontDescr.Text = fontDialog.Font.Name.ToString + " - " + fontDialog.Font.Size.ToString
+        tBFontDescr.Text = fontDialog.Font.Name + " - " + fontDialog.Font.Size.ToString
 
         ' This covers every Pulsantiera row of every panel type, not only the type being filled.
         ' The AcceptChanges that follows keeps these edits from showing as pending row changes.

@@ -117,7 +117,6 @@ Partial Public Class FormView
     ''' </summary>
     Private Sub btnSaveInsert6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveInsert6.Click
 
-        Dim childNode As TreeNode
         Dim parentNode As TreeNode
         Dim tmpPulsantieraRow As Pulsantiere.PulsantieraRow
 
@@ -166,12 +165,12 @@ Partial Public Class FormView
 
             ' A tree node shows one line, so each line break becomes two spaces; "AB" + vbNewLine
             ' + "CD" shows as "AB  CD".
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoA.Replace(vbNewLine, "  "))
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoB.Replace(vbNewLine, "  "))
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoC.Replace(vbNewLine, "  "))
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoD.Replace(vbNewLine, "  "))
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoE.Replace(vbNewLine, "  "))
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoF.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoA.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoB.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoC.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoD.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoE.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoF.Replace(vbNewLine, "  "))
             ' Collapsing everything and then expanding this panel leaves only the panel just saved
             ' open.
             treeViewPulsantiere.CollapseAll()
@@ -209,12 +208,12 @@ Partial Public Class FormView
             ' loses its extra nodes.
             parentNode.Nodes.Clear() 'Remove existing child node
             parentNode.ImageIndex = 0 'Set icon image
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoA.Replace(vbNewLine, "  "))
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoB.Replace(vbNewLine, "  "))
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoC.Replace(vbNewLine, "  "))
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoD.Replace(vbNewLine, "  "))
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoE.Replace(vbNewLine, "  "))
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoF.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoA.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoB.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoC.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoD.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoE.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoF.Replace(vbNewLine, "  "))
             treeViewPulsantiere.CollapseAll()
             parentNode.ExpandAll()
         End If
@@ -227,7 +226,6 @@ Partial Public Class FormView
     ''' Same flow as the six-button save, using the three-button boxes and image 1.
     ''' </summary>
     Private Sub btnSaveInsert3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveInsert3.Click
-        Dim childNode As TreeNode
         Dim parentNode As TreeNode
         Dim tmpPulsantieraRow As Pulsantiere.PulsantieraRow
 
@@ -262,9 +260,9 @@ Partial Public Class FormView
                 Exit Sub
             End Try
 
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoA.Replace(vbNewLine, "  "))
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoB.Replace(vbNewLine, "  "))
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoC.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoA.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoB.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoC.Replace(vbNewLine, "  "))
             treeViewPulsantiere.CollapseAll()
             parentNode.ExpandAll()
             RefreshTextBoxCurrentRecord()
@@ -295,9 +293,9 @@ Partial Public Class FormView
             parentNode = treeViewPulsantiere.SelectedNode
             parentNode.Nodes.Clear() 'Remove existing child node
             parentNode.ImageIndex = 1 'Set icon image
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoA.Replace(vbNewLine, "  "))
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoB.Replace(vbNewLine, "  "))
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoC.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoA.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoB.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoC.Replace(vbNewLine, "  "))
             treeViewPulsantiere.CollapseAll()
             parentNode.ExpandAll()
         End If
@@ -308,7 +306,6 @@ Partial Public Class FormView
     ''' Same flow as the six-button save, using the single box and image 2.
     ''' </summary>
     Private Sub btnSaveInsert1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveInsert1.Click
-        Dim childNode As TreeNode
         Dim parentNode As TreeNode
         Dim tmpPulsantieraRow As Pulsantiere.PulsantieraRow
 
@@ -343,7 +340,7 @@ Partial Public Class FormView
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, Application.ProductName)
                 Exit Sub
             End Try
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoA.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoA.Replace(vbNewLine, "  "))
             treeViewPulsantiere.CollapseAll()
             parentNode.ExpandAll()
             RefreshTextBoxCurrentRecord()
@@ -374,7 +371,7 @@ Partial Public Class FormView
             parentNode = treeViewPulsantiere.SelectedNode
             parentNode.Nodes.Clear() 'Remove existing child node
             parentNode.ImageIndex = 2 'Set icon image
-            childNode = parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoA.Replace(vbNewLine, "  "))
+            parentNode.Nodes.Add(tmpPulsantieraRow.TextCartellinoA.Replace(vbNewLine, "  "))
             treeViewPulsantiere.CollapseAll()
             parentNode.ExpandAll()
         End If

@@ -1,12 +1,9 @@
-Imports Art1235.DatasetPulsantiere
 Imports System.Data.SqlClient
 Imports System.Drawing.Printing
-Imports Art1235.ArtClass
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions
 Imports CrystalDecisions.Shared
 Imports CrystalDecisions.ReportSource
-Imports Art1235.ArtConstant
 Imports System.Resources
 
 

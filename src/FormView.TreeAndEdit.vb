@@ -54,7 +54,7 @@ Partial Public Class FormView
                 posiz = appoD.IndexOf("[") + 1
                 posizfin = appoD.IndexOf("]", posiz)
                 coloreFont = appoD.Substring(posiz, posizfin - posiz)
-                fontDialog.Font = New Font(nomeFont, Convert.ToInt32(dimensioneFont.ToString))
+                fontDialog.Font = New Font(nomeFont, Convert.ToInt32(dimensioneFont))
                 fontDialog.Color = Color.FromName(coloreFont)
                 LoadFontParameters()
             End If
@@ -601,8 +601,6 @@ Partial Public Class FormView
 
 
         Do
-            Dim wh As Boolean = False
-
             testL1.Font = New Font(MioFont.FontFamily, dim1, MioFont.Style)
             testL2.Font = New Font(MioFont.FontFamily, dim2, MioFont.Style)
             testL1.Refresh()
@@ -616,11 +614,9 @@ Partial Public Class FormView
                 testL2.Font = New Font(MioFont.FontFamily, dim2 - 1, MioFont.Style)
                 Exit Do
             Else
-                If Not wh Then
-                    OldDim1 = dim1
-                    dim1 += 1
-                    dim2 = dim1 \ 2
-                End If
+                OldDim1 = dim1
+                dim1 += 1
+                dim2 = dim1 \ 2
             End If
         Loop Until dim1 >= 300
 
