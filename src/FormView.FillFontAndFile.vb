@@ -16,7 +16,7 @@ Partial Public Class FormView
         Dim MyRowCartellini As Cartellini.CartellinoRow
         Dim DummyReturn As Integer = 1
         Dim MinSize As Integer = 1000
-        Dim MyNumber As Integer = 0
+        Dim FittedSize As Integer = 0
 
         ' Ho inserito il parametro "X6Pulsanti" come sprintf perchè bisogna distinguere poi i cartellini DA 1 DA 3 e DA 6 pulsanti
         DatasetCartellini.Clear()
@@ -30,37 +30,37 @@ Partial Public Class FormView
                 ' The typed accessor throws on a DBNull text, so every panel row is expected to
                 ' carry a string, possibly empty. Only a non-empty string takes part in sizing.
                 If MyRowPulsantiera.TextCartellinoA.Length > 0 Then
-                    MyNumber = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoA, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
+                    FittedSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoA, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
                     ' MinSize ends as the smallest fitted size among all non-empty labels of this
                     ' panel type. For example, fits of 14, 11 and 16 give 11, and the shared font
                     ' becomes 11. With no non-empty label, MinSize stays at 1000 and the font is
                     ' left as it is.
-                    If MinSize > MyNumber Then MinSize = MyNumber
+                    If MinSize > FittedSize Then MinSize = FittedSize
                 End If
 
                 If MyRowPulsantiera.TextCartellinoB.Length > 0 Then
-                    MyNumber = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoB, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
-                    If MinSize > MyNumber Then MinSize = MyNumber
+                    FittedSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoB, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
+                    If MinSize > FittedSize Then MinSize = FittedSize
                 End If
 
                 If MyRowPulsantiera.TextCartellinoC.Length > 0 Then
-                    MyNumber = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoC, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
-                    If MinSize > MyNumber Then MinSize = MyNumber
+                    FittedSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoC, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
+                    If MinSize > FittedSize Then MinSize = FittedSize
                 End If
 
                 If MyRowPulsantiera.TextCartellinoD.Length > 0 Then
-                    MyNumber = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoD, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
-                    If MinSize > MyNumber Then MinSize = MyNumber
+                    FittedSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoD, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
+                    If MinSize > FittedSize Then MinSize = FittedSize
                 End If
 
                 If MyRowPulsantiera.TextCartellinoE.Length > 0 Then
-                    MyNumber = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoE, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
-                    If MinSize > MyNumber Then MinSize = MyNumber
+                    FittedSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoE, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
+                    If MinSize > FittedSize Then MinSize = FittedSize
                 End If
 
                 If MyRowPulsantiera.TextCartellinoF.Length > 0 Then
-                    MyNumber = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoF, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
-                    If MinSize > MyNumber Then MinSize = MyNumber
+                    FittedSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoF, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
+                    If MinSize > FittedSize Then MinSize = FittedSize
                 End If
             Next
             ' devo aggiornare il font e tutto 
@@ -227,7 +227,7 @@ Partial Public Class FormView
         Dim MyRowCartellini As Cartellini.CartellinoRow
         Dim DummyReturn As Integer = 1
         Dim MinSize As Integer = 1000
-        Dim MyNumber As Integer = 0
+        Dim FittedSize As Integer = 0
 
         DatasetCartellini.Clear()
 
@@ -237,18 +237,18 @@ Partial Public Class FormView
         If CBAutoMinSizeText.Checked = True Then
             For Each MyRowPulsantiera As Pulsantiere.PulsantieraRow In MyRecordPulsantiera
                 If MyRowPulsantiera.TextCartellinoA.Length > 0 Then
-                    MyNumber = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoA, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
-                    If MinSize > MyNumber Then MinSize = MyNumber
+                    FittedSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoA, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
+                    If MinSize > FittedSize Then MinSize = FittedSize
                 End If
 
                 If MyRowPulsantiera.TextCartellinoB.Length > 0 Then
-                    MyNumber = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoB, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
-                    If MinSize > MyNumber Then MinSize = MyNumber
+                    FittedSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoB, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
+                    If MinSize > FittedSize Then MinSize = FittedSize
                 End If
 
                 If MyRowPulsantiera.TextCartellinoC.Length > 0 Then
-                    MyNumber = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoC, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
-                    If MinSize > MyNumber Then MinSize = MyNumber
+                    FittedSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoC, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
+                    If MinSize > FittedSize Then MinSize = FittedSize
                 End If
             Next
             If MinSize < 1000 Then
@@ -337,7 +337,7 @@ Partial Public Class FormView
         Dim MyRowCartellini As Cartellini.CartellinoRow
         Dim DummyReturn As Integer = 1
         Dim MinSize As Integer = 1000
-        Dim MyNumber As Integer = 0
+        Dim FittedSize As Integer = 0
 
         DatasetCartellini.Clear()
 
@@ -346,8 +346,8 @@ Partial Public Class FormView
         If CBAutoMinSizeText.Checked = True Then
             For Each MyRowPulsantiera As Pulsantiere.PulsantieraRow In MyRecordPulsantiera
                 If MyRowPulsantiera.TextCartellinoA.Length > 0 Then
-                    MyNumber = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoA, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
-                    If MinSize > MyNumber Then MinSize = MyNumber
+                    FittedSize = RecuperMaxDimensioneFont(DummyReturn, MyRowPulsantiera.TextCartellinoA, fontDialog.Font, MaxAltezzaInTwip, MaxLarghezzaInTwip, MaxAltezzaInTwip2, MaxAltezzaInTwip3, MaxAltezzaInTwip4)
+                    If MinSize > FittedSize Then MinSize = FittedSize
                 End If
             Next
             If MinSize < 1000 Then
@@ -502,7 +502,7 @@ Partial Public Class FormView
 #End Region
 
 
-#Region "Gestione fle"
+#Region "Gestione file"
 
     ''' <summary>
     ''' Saving is offered only when there is at least one panel row. The file is written in the

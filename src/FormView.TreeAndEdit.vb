@@ -458,7 +458,7 @@ Partial Public Class FormView
     End Sub
 #End Region
 
-#Region " Edit Bottom "
+#Region " Edit Buttons "
     ''' <summary>
     ''' Deselecting makes BtnModify and BtnClearCurrent do nothing until a panel is chosen again.
     ''' </summary>
@@ -471,7 +471,7 @@ Partial Public Class FormView
 
     Private Sub BtnClearCurrent_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnClearCurrent.Click
         Dim button As MsgBoxResult
-        Dim capo As Integer
+        Dim index As Integer
         If DatasetPulsantiere.Pulsantiera.Rows.Count > 0 Then
             ' Delete needs a selected panel, and BtnNew leaves none selected.
             If treeViewPulsantiere.SelectedNode Is Nothing Then
@@ -487,12 +487,12 @@ Partial Public Class FormView
 
             If button = MsgBoxResult.Ok Then
                 Try
-                    capo = treeViewPulsantiere.SelectedNode.Index
+                    index = treeViewPulsantiere.SelectedNode.Index
                     ' The row index equals the selected node index. AcceptChanges removes the
                     ' deleted row for good, so later rows shift down by one. Without it, the
                     ' deleted row would stay in Rows and reading its fields would throw. The tree
                     ' is rebuilt so the node numbers follow the new order.
-                    DatasetPulsantiere.Pulsantiera(capo).Delete()
+                    DatasetPulsantiere.Pulsantiera(index).Delete()
                     DatasetPulsantiere.Pulsantiera.AcceptChanges()
                     FillTreeViewPulsantiere()
                 Catch err As Exception
@@ -504,7 +504,7 @@ Partial Public Class FormView
     End Sub
 
 #End Region
-#Region " New Arrangement "
+#Region " Form Closing "
     ''' <summary>
     ''' This releases the cached resource sets of the form's resource manager.
     ''' </summary>
@@ -513,7 +513,7 @@ Partial Public Class FormView
     End Sub
 
 #End Region
-#Region " Primitive Editing "
+#Region " Modify "
     Private Sub BtnModify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnModify.Click
         If treeViewPulsantiere.SelectedNode Is Nothing Then
             Return
@@ -563,7 +563,7 @@ Partial Public Class FormView
         Dim dim2 As Integer = 3
         Dim OldDim1 As Integer
         Dim ParzialeTesto As String
-        Dim mInt As Integer = 1
+        Dim NumeroRighe As Integer = 1
         Dim MaxAltezzaInPixel, MaxLarghezzaInPixel, MaxAltezzaInPixel2, MaxAltezzaInPixel3, MaxAltezzaInPixel4 As Integer
 
         ' Heights and widths are converted at 15 twips per pixel, and the division rounds to an
@@ -592,10 +592,11 @@ Partial Public Class FormView
         testL2.Text = " "
 
         ParzialeTesto = testL1.Text
-        ' mInt ends as the line count, for example 3 for "A" & vbCrLf & "B" & vbCrLf & "C". Font
-        ' height times mInt is tested against the height as well as the label's own Height.
+        ' NumeroRighe ends as the line count, for example 3 for "A" & vbCrLf & "B" & vbCrLf & "C".
+        ' Font height times NumeroRighe is tested against the height as well as the label's own
+        ' Height.
         While ParzialeTesto.IndexOf(vbCrLf) >= 0
-            mInt += 1
+            NumeroRighe += 1
             ParzialeTesto = ParzialeTesto.Remove(ParzialeTesto.IndexOf(vbCrLf), 2)
         End While
 
@@ -606,7 +607,7 @@ Partial Public Class FormView
             testL1.Refresh()
 
 
-            If (testL1.Height > MaxAltezzaInPixel Or testL1.Width + testL2.Width > MaxLarghezzaInPixel Or testL1.Font.Height * mInt > MaxAltezzaInPixel) Then
+            If (testL1.Height > MaxAltezzaInPixel Or testL1.Width + testL2.Width > MaxLarghezzaInPixel Or testL1.Font.Height * NumeroRighe > MaxAltezzaInPixel) Then
                 OldDim1 = dim1 - 1
                 ' The fonts are stepped back one size so the LabelNumb tests below measure the
                 ' size that is returned.
@@ -620,11 +621,11 @@ Partial Public Class FormView
             End If
         Loop Until dim1 >= 300
 
-        If testL1.Height < MaxAltezzaInPixel4 And testL1.Font.Height * mInt < MaxAltezzaInPixel4 Then
+        If testL1.Height < MaxAltezzaInPixel4 And testL1.Font.Height * NumeroRighe < MaxAltezzaInPixel4 Then
             LabelNumb = 4
-        ElseIf testL1.Height < MaxAltezzaInPixel3 And testL1.Font.Height * mInt < MaxAltezzaInPixel3 Then
+        ElseIf testL1.Height < MaxAltezzaInPixel3 And testL1.Font.Height * NumeroRighe < MaxAltezzaInPixel3 Then
             LabelNumb = 3
-        ElseIf testL1.Height < MaxAltezzaInPixel2 And testL1.Font.Height * mInt < MaxAltezzaInPixel2 Then
+        ElseIf testL1.Height < MaxAltezzaInPixel2 And testL1.Font.Height * NumeroRighe < MaxAltezzaInPixel2 Then
             LabelNumb = 2
         End If
 
@@ -646,17 +647,17 @@ Partial Public Class FormView
     ''' <param name="MaxLarghezzaInTwip">Larghezza massima dell'etichetta in unità twip</param>
     ''' <returns> Restituisce il numero di etichette in cui è stato diviso il testo originale.</returns>
     Public Function RecuperaNumeroEtichetta(ByVal Testo As String, ByVal MioFont As Font, ByVal MaxAltezzaInTwip As Integer, ByVal MaxLarghezzaInTwip As Integer, ByVal MaxAltezzaInTwip2 As Integer, ByVal MaxAltezzaInTwip3 As Integer, ByVal MaxAltezzaInTwip4 As Integer) As Integer
-        ' Testa1 ends as the number of printed lines: explicit CrLf lines plus one for every width
-        ' wrap. The result is 4, 3 or 2 from the first height test that fits that many lines at
-        ' the given font, and otherwise 1.
+        ' NumeroRighe ends as the number of printed lines: explicit CrLf lines plus one for every
+        ' width wrap. The result is 4, 3 or 2 from the first height test that fits that many lines
+        ' at the given font, and otherwise 1.
         Dim Pnl As New Panel()
         Dim testL As New Label()
-        Dim dim1 As Integer = 1
+        Dim LabelNumb As Integer = 1
         Dim ParzialeTesto As String
         Dim IndexFine As Integer = 0
         Dim Counter As Integer
-        Dim Testa() As String = New String(0) {}
-        Dim Testa1 As Integer = 1
+        Dim Righe() As String = New String(0) {}
+        Dim NumeroRighe As Integer = 1
         Dim OldIndex As Integer = -1
         Dim MaxAltezzaInPixel, MaxLarghezzaInPixel, MaxAltezzaInPixel2, MaxAltezzaInPixel3, MaxAltezzaInPixel4 As Integer
 
@@ -679,17 +680,17 @@ Partial Public Class FormView
         ParzialeTesto = testL.Text
         'ParzialeTesto.IndexOf da' -1 se la stringa non è contenuta 
         While ParzialeTesto.IndexOf(vbCrLf) >= 0
-            ' This splits on CrLf. For "A" & vbCrLf & "B", Testa becomes {"A", "B"} and Testa1
-            ' becomes 2. The last piece is stored after the loop.
-            ReDim Preserve Testa(Testa1)
-            Testa1 += 1
-            Testa(Testa1 - 2) = ParzialeTesto.Substring(0, ParzialeTesto.IndexOf(vbCrLf))
+            ' This splits on CrLf. For "A" & vbCrLf & "B", Righe becomes {"A", "B"} and
+            ' NumeroRighe becomes 2. The last piece is stored after the loop.
+            ReDim Preserve Righe(NumeroRighe)
+            NumeroRighe += 1
+            Righe(NumeroRighe - 2) = ParzialeTesto.Substring(0, ParzialeTesto.IndexOf(vbCrLf))
             ParzialeTesto = ParzialeTesto.Substring(ParzialeTesto.IndexOf(vbCrLf) + 2)
         End While
 
-        Testa(Testa1 - 1) = ParzialeTesto
+        Righe(NumeroRighe - 1) = ParzialeTesto
 
-        For Each TestoRiga As String In Testa
+        For Each TestoRiga As String In Righe
 
             OldIndex = 0
             IndexFine = 0
@@ -706,7 +707,7 @@ Partial Public Class FormView
                     ' space starts the next line, wrapping at the word. If not, the next line
                     ' restarts at the character where the text overflowed.
                     If testL.Width >= MaxLarghezzaInPixel Then
-                        Testa1 += 1
+                        NumeroRighe += 1
                         If OldIndex > 0 And IndexFine > OldIndex Then
                             ParzialeTesto = ParzialeTesto.Substring(OldIndex + 1)
                             IndexFine = IndexFine - OldIndex
@@ -729,14 +730,14 @@ Partial Public Class FormView
         'Posso in quanto nell'utilizzare 35 (carta parziale 2/3 moduli pulsantiera 6 pulsanti) o 33 (carta completa 2/3 moduli pulsantiera 6 pulsanti) 
         'si hanno 2 scelte. 1)Non ho default perche la posizione cambia. 2) 2 default diversi cosa che cmq mi farebbe distinguere le 3 caselle
         '--->2/3 moduli pulsantiera 6 pulsanti  6 moduli pulsantiera 3 pulsanti
-        If testL.Height < MaxAltezzaInPixel4 And testL.Font.Height * Testa1 < MaxAltezzaInPixel4 Then
-            dim1 = 4
+        If testL.Height < MaxAltezzaInPixel4 And testL.Font.Height * NumeroRighe < MaxAltezzaInPixel4 Then
+            LabelNumb = 4
             'Posso in quanto 4 moduli verticali conincidono col pulsantiera2 tip e cm.  12 moduli pulsantiera 3 pulsanti
-        ElseIf testL.Height < MaxAltezzaInPixel3 And testL.Font.Height * Testa1 < MaxAltezzaInPixel3 Then
-            dim1 = 3
+        ElseIf testL.Height < MaxAltezzaInPixel3 And testL.Font.Height * NumeroRighe < MaxAltezzaInPixel3 Then
+            LabelNumb = 3
             'Posso in quanto ho eliminato la larghezza tra i pulsanti. 3 moduli pulsantiera 3 pulsanti
-        ElseIf testL.Height < MaxAltezzaInPixel2 And testL.Font.Height * Testa1 < MaxAltezzaInPixel2 Then
-            dim1 = 2
+        ElseIf testL.Height < MaxAltezzaInPixel2 And testL.Font.Height * NumeroRighe < MaxAltezzaInPixel2 Then
+            LabelNumb = 2
         End If
 
 
@@ -746,7 +747,7 @@ Partial Public Class FormView
         Pnl = Nothing
         GC.Collect()
 
-        Return dim1
+        Return LabelNumb
     End Function
 #End Region
 
