@@ -1,5 +1,5 @@
 ''' <summary>
-''' The panel jobs of the main window: new file, add, new, modify, delete, navigate, alignment,
+''' What the main window does with panels: new file, add, new, modify, delete, navigate, alignment,
 ''' paper types and font.
 ''' </summary>
 Public Class PanelTests
